@@ -605,7 +605,7 @@ Public Class frm_Principal
         ' record's CodB, or -1.
         Dim reader As DataTableReader
 
-        Dim str As String = "SELECT Codigo FROM Razas WHERE Codigo = " & Val(cod).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND CodB <> " & CStr(_CodidoCabecera) & ";"
+        Dim str As String = "SELECT Codigo, CodB FROM Razas WHERE Codigo = " & Val(cod).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND CodB <> " & CStr(_CodidoCabecera) & ";"
 
 
         reader = _ConexionBD.ConsultaBD_DataTableReader(str)

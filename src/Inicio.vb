@@ -1,0 +1,5 @@
+Module Inicio
+    Sub Main()
+        Application.Run(New frm_Principal())
+    End Sub
+End Module

@@ -1,0 +1,7 @@
+' The suite's start-up values; this form only creates it.
+Namespace Global.Utilidades
+
+    Public Class VariablesIniciales
+    End Class
+
+End Namespace
