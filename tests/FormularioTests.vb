@@ -129,4 +129,11 @@ Public Class FormularioTests
         Assert.Equal({"Ayuda"}, Dialogos(Sub() Pulsar(f, "FMay_AbrirAyuda")))
     End Sub
 
+    <Fact>
+    Public Sub Ayuda_ConPagina_LaAbreSinAviso()
+        Dim f As frm_Principal = Abrir()
+        Environment.SetEnvironmentVariable("BROWSER", "true")
+        Assert.Empty(Dialogos(Sub() Pulsar(f, "FMay_AbrirAyuda")))
+    End Sub
+
 End Class

@@ -32,8 +32,10 @@ Namespace Global.Utilidades
 
         ''' <summary>Opens the help page at ruta, or says that it is missing.</summary>
         Public Sub AbrirAyuda(ByVal nombreAyuda As String, ByVal ruta As String)
-            If IO.File.Exists(ruta) Then
+            If IO.File.Exists(ruta) AndAlso Environment.OSVersion.Platform = PlatformID.Win32NT Then
                 Process.Start(ruta)
+            ElseIf IO.File.Exists(ruta) Then
+                Process.Start("xdg-open", """" & ruta.Replace("\", IO.Path.DirectorySeparatorChar) & """")
             Else
                 MsgBox("No se encuentra la ayuda " & ruta, MsgBoxStyle.Information, "Ayuda")
             End If
