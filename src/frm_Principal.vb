@@ -144,7 +144,7 @@ Public Class frm_Principal
 
     ''' <summary>
     ''' The single form handed out by Instance; it is cleared on exit or on a failed licence check,
-    ''' so the next call builds a new form.
+    ''' and once closed it is disposed, so the next call builds a new form.
     ''' </summary>
     Private Shared _Instance As frm_Principal
 
@@ -303,9 +303,9 @@ Public Class frm_Principal
 
         MostrarEmpleado()
         'Codigo para labels de introducción de datos según el tipo de BD
-        If _nombreBBdd.Contains("Interna") Then
+        If _nombreBBdd.Contains("INTERNA") Then
             ' Frame4 holds the language list and the zoom and theme buttons; it is hidden when the
-            ' database name contains "Interna".
+            ' database name, stored upper-cased, contains "INTERNA".
             Me.Frame4.Visible = False
         End If
     End Sub
@@ -318,6 +318,8 @@ Public Class frm_Principal
         Dim str As String = "SELECT * FROM RAZAS WHERE Raza is not null"
         Dim dt As DataTable = _ConexionBD.ConsultaBD_DataTable(str)
 
+        ' Soft-deleted rows (CodB = -1) are left out of the grid.
+        dt.DefaultView.RowFilter = "CodB <> -1"
         Me.grid_razas.DataSource = dt
 
         Dim i As Integer
@@ -431,7 +433,7 @@ Public Class frm_Principal
             Me.grid_razas.ClearSelection()
             ' Setting CurrentCell moves CurrentRow, which MostrarEmpleado then reads;
             ' ClearSelection first drops any other highlighted rows.
-            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Row).Cells("CodigoCliente")
+            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Row).Cells("id")
             Me.grid_razas.Refresh()
             Call MostrarEmpleado()
         End If
@@ -445,7 +447,7 @@ Public Class frm_Principal
         If (Me.grid_razas.RowCount > 0) Then
 
             Me.grid_razas.ClearSelection()
-            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Me.grid_razas.RowCount - 1).Cells("CodigoCliente")
+            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Me.grid_razas.RowCount - 1).Cells("id")
             Me.grid_razas.Refresh()
             Call MostrarEmpleado()
         End If
@@ -467,7 +469,7 @@ Public Class frm_Principal
                 End If
             End If
             Me.grid_razas.ClearSelection()
-            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Row).Cells("CodigoCliente")
+            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Row).Cells("id")
             Me.grid_razas.Refresh()
 
             Call MostrarEmpleado()
@@ -481,7 +483,7 @@ Public Class frm_Principal
     Private Sub PrimerEmpleado_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrimero.Click
         If (Me.grid_razas.RowCount > 0) Then
             Me.grid_razas.ClearSelection()
-            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(0).Cells("CodigoCliente")
+            Me.grid_razas.CurrentCell = Me.grid_razas.Rows(0).Cells("id")
             Me.grid_razas.Refresh()
 
             Call MostrarEmpleado()
@@ -500,7 +502,7 @@ Public Class frm_Principal
             Row = 0
         End If
         Me.grid_razas.ClearSelection()
-        Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Row).Cells("CodigoCliente")
+        Me.grid_razas.CurrentCell = Me.grid_razas.Rows(Row).Cells("id")
         Me.grid_razas.Refresh()
         Call MostrarEmpleado()
 
@@ -885,7 +887,7 @@ Public Class frm_Principal
 
                 If filas.Any() Then
                     grid.ClearSelection()
-                    grid.CurrentCell = grid_razas.Rows(filas.FirstOrDefault().Index).Cells("CodigoCliente")
+                    grid.CurrentCell = grid_razas.Rows(filas.FirstOrDefault().Index).Cells("id")
                     grid.Refresh()
                     encontrado = True
                 End If
@@ -1088,9 +1090,9 @@ Public Class frm_Principal
                    ByVal proc As String, _
                    ByVal tamaño As Redimensionar, ByVal idiomaTrad As String) As frm_Principal
         Get
-            ' Creates the form on first use or after it was cleared; later calls bring the
+            ' Creates the form on first use or after it was cleared or closed; later calls bring the
             ' existing form to the front and ignore the new arguments.
-            If _Instance Is Nothing Then
+            If _Instance Is Nothing OrElse _Instance.IsDisposed Then
                 _Instance = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
             Else
                 _Instance.Activate()
@@ -1120,14 +1122,15 @@ Public Class frm_Principal
     ' */
     Private Sub AbrirConexion()
 
-        ' Opens the working database from the current folder; any error while opening is caught
-        ' and ignored, leaving conexion unopened.
+        ' Opens the working database from the current folder; an error while opening is passed on
+        ' to the caller.
         Dim rutaBD As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=BaseDatos.accdb"
 
         conexion = New OleDbConnection(rutaBD)
         Try
             conexion.Open()
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub

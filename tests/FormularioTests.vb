@@ -7,18 +7,23 @@ Public Class FormularioTests
     <Fact>
     Public Sub Inicio_LlenaLaRejillaYMuestraLaPrimeraRaza()
         Dim f As frm_Principal = Abrir()
-        Assert.Equal(4, f.grid_razas.RowCount)
+        Assert.Equal(3, f.grid_razas.RowCount)
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
         Assert.Equal("1", f.txtcodigo.Text)
+        Dim cn As OleDbConnection = Campo(f, "conexion")
+        Dim otra As frm_Principal = frm_Principal.Instance(cn, "D1", "P1", Campo(f, "_Redimensionar"), "es")
+        Dim h As IntPtr = otra.Handle
+        otra.Close()
+        Assert.False(frm_Principal.Instance(cn, "D1", "P1", Campo(f, "_Redimensionar"), "es").IsDisposed)
     End Sub
 
     <Fact>
     Public Sub Navegacion_RecorreLasRazas()
         Dim f As frm_Principal = Abrir()
         Pulsar(f, "UltimoEmpleado_Click")
-        Assert.Equal("Pirenaica", f.txtnombre.Text)
-        Pulsar(f, "AnteriorEmpleado_Click")
         Assert.Equal("Rubia Gallega", f.txtnombre.Text)
+        Pulsar(f, "AnteriorEmpleado_Click")
+        Assert.Equal("Frisona", f.txtnombre.Text)
         Pulsar(f, "PrimerEmpleado_Click")
         Pulsar(f, "AnteriorEmpleado_Click")
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
