@@ -3,7 +3,7 @@
 ' copies the grid's current row into the text boxes. Navigation buttons and grid clicks move
 ' CurrentCell and call MostrarEmpleado again. Typing in a text box switches to edit mode and shows
 ' the Aceptar/Cancelar panel. _Codigo records which operation cmdAceptar_Click will run, and
-' _CodidoCabecera holds the CodB of the record in hand, so both must be set before Aceptar is
+' _CodigoCabecera holds the CodB of the record in hand, so both must be set before Aceptar is
 ' pressed.
 Imports System.Data.OleDb
 Imports Utilidades
@@ -72,7 +72,7 @@ Public Class frm_Principal
     ''' CodB of the record shown, or MAX(CODB)+1 after cmdNuevo; it is the key for updates and the
     ''' soft delete, and it excludes the record itself in ComprobarCodigoExistente.
     ''' </summary>
-    Private _CodidoCabecera As Long
+    Private _CodigoCabecera As Long
 
     ''' <summary>
     ''' Pending operation: "" while browsing, or "NUEVO", "MODIFICAR" or "ELIMINAR"; MostrarEmpleado
@@ -367,7 +367,7 @@ Public Class frm_Principal
             Me.txtObservaciones.Text = IIf(IsDBNull(empleado.Cells("Observaciones").Value), "", empleado.Cells("Observaciones").Value)
             ' SELECT * feeds the grid, so RAZAS must have CodB and Empresa columns; CodB becomes
             ' the key for later saves and deletes.
-            _CodidoCabecera = empleado.Cells("CodB").Value
+            _CodigoCabecera = empleado.Cells("CodB").Value
 
             _DescripcionCabecera = IIf(IsDBNull(empleado.Cells("Empresa").Value), "", empleado.Cells("Empresa").Value)
 
@@ -548,9 +548,9 @@ Public Class frm_Principal
         dr = _ConexionBD.ConsultaBD_DataTableReader(strCodigo)
 
         If dr.Read Then
-            _CodidoCabecera = Long.Parse(IIf(IsDBNull(dr("codigoNum")), 0, dr("codigoNum"))) + 1
+            _CodigoCabecera = Long.Parse(IIf(IsDBNull(dr("codigoNum")), 0, dr("codigoNum"))) + 1
         Else
-            _CodidoCabecera = 1
+            _CodigoCabecera = 1
         End If
 
         ' A second query proposes a Codigo; a non-numeric result or no row leaves txtcodigo at
@@ -602,12 +602,12 @@ Public Class frm_Principal
     'pero si no existe devuelve -1
     Private Function ComprobarCodigoExistente(ByVal cod As String) As Long
         ' Looks for another record whose Codigo equals the numeric value of cod, skipping the
-        ' current _CodidoCabecera so a record keeps its own code when saved. Val turns "12a" into
+        ' current _CodigoCabecera so a record keeps its own code when saved. Val turns "12a" into
         ' 12 and "" into 0, and InvariantCulture keeps a decimal point in the SQL. Returns that
         ' record's CodB, or -1.
         Dim reader As DataTableReader
 
-        Dim str As String = "SELECT Codigo, CodB FROM Razas WHERE Codigo = " & Val(cod).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND CodB <> " & CStr(_CodidoCabecera) & ";"
+        Dim str As String = "SELECT Codigo, CodB FROM Razas WHERE Codigo = " & Val(cod).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND CodB <> " & CStr(_CodigoCabecera) & ";"
 
 
         reader = _ConexionBD.ConsultaBD_DataTableReader(str)
@@ -807,7 +807,7 @@ Public Class frm_Principal
 
         ' Builds a field = value list with single quotes doubled; for example, the name O'Neil
         ' becomes 'O''Neil'. NUEVO adds Codb and inserts; MODIFICAR updates the row where CodB =
-        ' _CodidoCabecera, also filtering on codp = _DescripcionCabecera when _OperadorSQL is
+        ' _CodigoCabecera, also filtering on codp = _DescripcionCabecera when _OperadorSQL is
         ' True.
         Dim SentenciaSQL As String = ""
         Dim estado As Boolean = False
@@ -821,7 +821,7 @@ Public Class frm_Principal
             SentenciaSQL = SentenciaSQL & ", Observaciones = '" & Me.txtObservaciones.Text.Replace("'", "''") & "'"
 
             If _Codigo = "NUEVO" Then
-                SentenciaSQL = SentenciaSQL & ", Codb = '" & CStr(Me._CodidoCabecera) & "'"
+                SentenciaSQL = SentenciaSQL & ", Codb = '" & CStr(Me._CodigoCabecera) & "'"
 
                 SentenciaSQL = SentenciaSQL & ";"
 
@@ -829,7 +829,7 @@ Public Class frm_Principal
 
             ElseIf _Codigo = "MODIFICAR" Then
 
-                _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & CStr(Me._CodidoCabecera) & IIf(_OperadorSQL, " AND codp = '" & _DescripcionCabecera & "'", ""), True, 22, "Modificación de datos de razas", "", _CodEmpleado)
+                _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & CStr(Me._CodigoCabecera) & IIf(_OperadorSQL, " AND codp = '" & _DescripcionCabecera & "'", ""), True, 22, "Modificación de datos de razas", "", _CodEmpleado)
 
             End If
 
@@ -837,7 +837,7 @@ Public Class frm_Principal
             ' True whether or not that row is found.
             Call cargarGridRazas()
 
-            Call BuscarEnGrid(CStr(_CodidoCabecera), "", "CodB", "", Me.grid_razas)
+            Call BuscarEnGrid(CStr(_CodigoCabecera), "", "CodB", "", Me.grid_razas)
             Call MostrarEmpleado()
             estado = True
 
@@ -903,10 +903,10 @@ Public Class frm_Principal
     ' */
     Private Sub eliminar_datos()
         Dim SentenciaSQL As String
-        ' Soft delete: sets CodB to -1 on the row whose CodB is _CodidoCabecera instead of
+        ' Soft delete: sets CodB to -1 on the row whose CodB is _CodigoCabecera instead of
         ' removing it, then reloads the grid and shows its current row.
         SentenciaSQL = "CodB = " & -1 & ";"
-        _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & _CodidoCabecera, True, 23, "", "", _CodEmpleado)
+        _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & _CodigoCabecera, True, 23, "", "", _CodEmpleado)
         Call cargarGridRazas()
         Call MostrarEmpleado()
     End Sub

@@ -110,7 +110,7 @@ Public Class FormularioTests
         Dialogos(Sub() Pulsar(f, "cmdRecuperar_Click"), Sub(d) d.DialogResult = DialogResult.OK)
         Assert.Equal(4L, Datos("SELECT CodB FROM RAZAS WHERE Raza = 'Pirenaica'").Rows(0)(0))
         Assert.Equal("Pirenaica", f.txtnombre.Text)
-        Assert.Equal(4L, Campo(f, "_CodidoCabecera"))
+        Assert.Equal(4L, Campo(f, "_CodigoCabecera"))
     End Sub
 
     <Fact>

@@ -29,7 +29,7 @@ Public Class LicenciaTests
         Dim f As frm_Principal = Abrir()
         Assert.Equal({"Aviso"}, Dialogos(Sub() Pulsar(f, "NuevoEmpleado_Click")))
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
-        Assert.Equal(1L, Campo(f, "_CodidoCabecera"))
+        Assert.Equal(1L, Campo(f, "_CodigoCabecera"))
         Assert.Equal("", Campo(f, "_Codigo"))
     End Sub
 
