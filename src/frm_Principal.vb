@@ -2,7 +2,7 @@
 ' translate the controls, and the Load handler fills grid_razas from RAZAS. MostrarEmpleado then
 ' copies the grid's current row into the text boxes. Navigation buttons and grid clicks move
 ' CurrentCell and call MostrarEmpleado again. Typing in a text box switches to edit mode and shows
-' the Aceptar/Cancelar panel. _Codigo records which operation cmdAceptar_Click will run, and
+' the Aceptar/Cancelar panel. _Operacion records which operation cmdAceptar_Click will run, and
 ' _CodigoCabecera holds the CodB of the record in hand, so both must be set before Aceptar is
 ' pressed.
 Imports System.Data.OleDb
@@ -78,7 +78,7 @@ Public Class frm_Principal
     ''' Pending operation: "" while browsing, or "NUEVO", "MODIFICAR" or "ELIMINAR"; MostrarEmpleado
     ''' resets it to "".
     ''' </summary>
-    Private _Codigo As String
+    Private _Operacion As String
 
     ''' <summary>
     ''' Empresa of the shown row, or _TablaMigrada after LimpiarFicha; used as the codp filter in
@@ -376,7 +376,7 @@ Public Class frm_Principal
 
         _MostrarEmpleado = True
         ' Back to browsing, so the next edit is treated as MODIFICAR.
-        _Codigo = ""
+        _Operacion = ""
 
 
     End Sub
@@ -530,7 +530,7 @@ Public Class frm_Principal
 
             ' Set last, because the text changes above may already have set MODIFICAR through
             ' ModoCambios; this overwrites it.
-            _Codigo = "NUEVO"
+            _Operacion = "NUEVO"
         Else
             Dim frmAviso As New frmAvisoLimite(conexion, _strDisco, _strProc, _Redimensionar, idiomaTrad, "PRODUCTOSINTERNA")
             frmAviso.ShowDialog()
@@ -683,9 +683,9 @@ Public Class frm_Principal
         Me.fm_boton.Left = Me.cmdPrimero.Left
         Me.fm_boton.Visible = True
 
-        ' Only an empty _Codigo becomes MODIFICAR, so NUEVO and ELIMINAR survive further typing.
-        If _Codigo = "" Then
-            _Codigo = "MODIFICAR"
+        ' Only an empty _Operacion becomes MODIFICAR, so NUEVO and ELIMINAR survive further typing.
+        If _Operacion = "" Then
+            _Operacion = "MODIFICAR"
         End If
 
     End Sub
@@ -701,7 +701,7 @@ Public Class frm_Principal
 
     Private Sub CancelarCambios()
 
-        ' Hiding the panel and redisplaying the current grid row also resets _Codigo to "".
+        ' Hiding the panel and redisplaying the current grid row also resets _Operacion to "".
         Me.fm_boton.Visible = False
         Call MostrarEmpleado()
 
@@ -741,7 +741,7 @@ Public Class frm_Principal
         ' other record's Codigo through ShowMessage and keeps edit mode open.
         Dim cod As Long = ComprobarCodigoExistente(txtcodigo.Text)
 
-        Select Case _Codigo
+        Select Case _Operacion
 
             Case "NUEVO"
                 If cod = -1 Then
@@ -794,7 +794,7 @@ Public Class frm_Principal
             ModoCambios()
 
             ' Set after ModoCambios, which would otherwise leave MODIFICAR.
-            _Codigo = "ELIMINAR"
+            _Operacion = "ELIMINAR"
             Me.lblMensajeEliminar.Visible = True
         End If
 
@@ -820,14 +820,14 @@ Public Class frm_Principal
             SentenciaSQL = SentenciaSQL & ", Raza= '" & Me.txtnombre.Text.Replace("'", "''") & "'"
             SentenciaSQL = SentenciaSQL & ", Observaciones = '" & Me.txtObservaciones.Text.Replace("'", "''") & "'"
 
-            If _Codigo = "NUEVO" Then
+            If _Operacion = "NUEVO" Then
                 SentenciaSQL = SentenciaSQL & ", Codb = '" & CStr(Me._CodigoCabecera) & "'"
 
                 SentenciaSQL = SentenciaSQL & ";"
 
                 _ConexionBD.Insert_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "")
 
-            ElseIf _Codigo = "MODIFICAR" Then
+            ElseIf _Operacion = "MODIFICAR" Then
 
                 _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & CStr(Me._CodigoCabecera) & IIf(_OperadorSQL, " AND codp = '" & _DescripcionCabecera & "'", ""), True, 22, "Modificación de datos de razas", "", _CodEmpleado)
 

@@ -39,10 +39,10 @@ Public Class FormularioTests
     Public Sub Editar_GuardaLaRazaMostrada()
         Dim f As frm_Principal = Abrir()
         f.txtnombre.Text = "Asturiana, de O'Neil"
-        Assert.Equal("MODIFICAR", Campo(f, "_Codigo"))
+        Assert.Equal("MODIFICAR", Campo(f, "_Operacion"))
         Assert.Empty(Dialogos(Sub() Pulsar(f, "cmdAceptar_Click")))
         Assert.Equal("Asturiana, de O'Neil", Datos("SELECT Raza FROM RAZAS WHERE CodB = 1").Rows(0)(0))
-        Assert.Equal("", Campo(f, "_Codigo"))
+        Assert.Equal("", Campo(f, "_Operacion"))
         Assert.Equal("Asturiana, de O'Neil", f.txtnombre.Text)
     End Sub
 
@@ -55,7 +55,7 @@ Public Class FormularioTests
         f.txtnombre.Text = ""
         Assert.Equal({"Información"}, Dialogos(Sub() Pulsar(f, "cmdAceptar_Click")))
         Assert.Equal("Asturiana de los Valles", Datos("SELECT Raza FROM RAZAS WHERE CodB = 1").Rows(0)(0))
-        Assert.Equal("MODIFICAR", Campo(f, "_Codigo"))
+        Assert.Equal("MODIFICAR", Campo(f, "_Operacion"))
     End Sub
 
     <Fact>
@@ -64,7 +64,7 @@ Public Class FormularioTests
         f.txtcodigo.Text = "2"
         Assert.Equal({"Información"}, Dialogos(Sub() Pulsar(f, "cmdAceptar_Click")))
         Assert.Equal(1L, Datos("SELECT Codigo FROM RAZAS WHERE CodB = 1").Rows(0)(0))
-        Assert.Equal("MODIFICAR", Campo(f, "_Codigo"))
+        Assert.Equal("MODIFICAR", Campo(f, "_Operacion"))
     End Sub
 
     <Fact>
@@ -73,7 +73,7 @@ Public Class FormularioTests
         f.txtnombre.Text = "Otra"
         Pulsar(f, "cmdCancelar_Click")
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
-        Assert.Equal("", Campo(f, "_Codigo"))
+        Assert.Equal("", Campo(f, "_Operacion"))
     End Sub
 
     <Fact>

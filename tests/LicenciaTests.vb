@@ -20,7 +20,7 @@ Public Class LicenciaTests
     Public Sub Eliminar_AvisaYNoBorra()
         Dim f As frm_Principal = Abrir()
         Assert.Equal({"Aviso"}, Dialogos(Sub() Pulsar(f, "cmdEliminar_Click")))
-        Assert.Equal("", Campo(f, "_Codigo"))
+        Assert.Equal("", Campo(f, "_Operacion"))
         Assert.Equal(1L, Datos("SELECT CodB FROM RAZAS WHERE id = 1").Rows(0)(0))
     End Sub
 
@@ -30,7 +30,7 @@ Public Class LicenciaTests
         Assert.Equal({"Aviso"}, Dialogos(Sub() Pulsar(f, "NuevoEmpleado_Click")))
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
         Assert.Equal(1L, Campo(f, "_CodigoCabecera"))
-        Assert.Equal("", Campo(f, "_Codigo"))
+        Assert.Equal("", Campo(f, "_Operacion"))
     End Sub
 
 End Class

@@ -45,7 +45,7 @@ Public Class UtilidadesTests
         Ejecutar("UPDATE RESTRICCIONES SET Modificar = 0")
         Dim f As frm_Principal = Abrir()
         f.txtnombre.Text = "Otra"
-        Assert.Equal("", Campo(f, "_Codigo"))
+        Assert.Equal("", Campo(f, "_Operacion"))
     End Sub
 
     <Fact>
