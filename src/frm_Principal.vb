@@ -57,7 +57,7 @@ Public Class frm_Principal
 
     ''' <summary>
     ''' The TextChanged handlers only enter edit mode while this is True; its value comes from
-    ''' ObtenerRestriccionModificar for this form's name, except that NuevoEmpleado forces it to
+    ''' ObtenerRestriccionModificar for this form's name, except that cmdNuevo_Click forces it to
     ''' True.
     ''' </summary>
     Private _SoloConsulta As Boolean = True
@@ -291,7 +291,7 @@ Public Class frm_Principal
     ''' Order matters: _ConexionBD and _Utilidades must exist before the queries run, and the grid
     ''' must be filled before MostrarEmpleado reads its current row.
     ''' </summary>
-    Private Sub Principal_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
+    Private Sub frm_Principal_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         _ConexionBD = New Utilidades.ConexionBD(conexion)
         _Utilidades = New Utilidades.Utilidades1(_ConexionBD, _strDisco, _strProc, _nombreBBdd, Application.StartupPath)
         'CODIGO CABECERA
@@ -384,7 +384,7 @@ Public Class frm_Principal
     '/**
     ' * Muestra un formulario de AYUDA en pantalla.
     ' */
-    Private Sub FMay_AbrirAyuda(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_Ayuda.Click, cmdAyudaHtml.Click
+    Private Sub AbrirAyuda_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_Ayuda.Click, cmdAyudaHtml.Click
         ' The help name stays empty except for the PRODUCTOSINTERNA database. The page is the
         ' title text with "Registro " removed and lower-cased, under Help in the start folder; for
         ' example, a title "Registro Razas" gives Help\razas.html.
@@ -416,7 +416,7 @@ Public Class frm_Principal
     '/**
     ' * Muestra el siguiente registro en pantalla.
     ' */
-    Private Sub AvanzarEmpleado_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSiguiente.Click
+    Private Sub cmdSiguiente_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSiguiente.Click
         Dim Row As Long
 
         ' Moves one row down, clamped to the last row; for example, with 5 rows and row 4 current,
@@ -443,7 +443,7 @@ Public Class frm_Principal
     '/**
     ' * Muestra el último registro en pantalla.
     ' */
-    Private Sub UltimoEmpleado_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUltimo.Click
+    Private Sub cmdUltimo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUltimo.Click
         If (Me.grid_razas.RowCount > 0) Then
 
             Me.grid_razas.ClearSelection()
@@ -456,7 +456,7 @@ Public Class frm_Principal
     '/**
     ' * Muestra el registro anterior en pantalla.
     ' */
-    Private Sub AnteriorEmpleado_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAnterior.Click
+    Private Sub cmdAnterior_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAnterior.Click
         Dim Row As Long
         ' Moves one row up and stops at row 0.
         If (Me.grid_razas.RowCount > 0) Then
@@ -480,7 +480,7 @@ Public Class frm_Principal
     '/**
     ' * Muestra el primer registro en pantalla.
     ' */
-    Private Sub PrimerEmpleado_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrimero.Click
+    Private Sub cmdPrimero_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrimero.Click
         If (Me.grid_razas.RowCount > 0) Then
             Me.grid_razas.ClearSelection()
             Me.grid_razas.CurrentCell = Me.grid_razas.Rows(0).Cells("id")
@@ -494,7 +494,7 @@ Public Class frm_Principal
     ''' A header click gives RowIndex -1; that value and any other out-of-range index fall back to
     ''' row 0 before the row is shown.
     ''' </summary>
-    Private Sub DatagridVentas_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_razas.CellClick
+    Private Sub grid_razas_CellClick(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_razas.CellClick
         'numero de fila sobre la que se ha hecho click.
         Dim Row As Long = eventArgs.RowIndex
 
@@ -511,7 +511,7 @@ Public Class frm_Principal
     '/**
     '*	muestra el window para hacer la inserción de un nuevo registro.
     '*/
-    Private Sub NuevoEmpleado_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNuevo.Click
+    Private Sub cmdNuevo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNuevo.Click
 
         ' Runs only while the PRODUCTOSINTERNA item limit is not reached; otherwise the limit
         ' notice is shown modally and nothing changes.
@@ -627,7 +627,7 @@ Public Class frm_Principal
     '*/
     Private Sub LimpiarFicha()
         ' Each assignment raises TextChanged; MostrarEmpleado guards against edit mode with
-        ' _MostrarEmpleado, while NuevoEmpleado does not.
+        ' _MostrarEmpleado, while cmdNuevo_Click does not.
         Me.txtcodigo.Text = ""
 
         Me.txtnombre.Text = ""
@@ -638,7 +638,7 @@ Public Class frm_Principal
         _DescripcionCabecera = _TablaMigrada
     End Sub
 
-    Private Sub SetAzulEntrada(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtObservaciones.GotFocus, txtnombre.GotFocus, txtcodigo.GotFocus
+    Private Sub txt_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtObservaciones.GotFocus, txtnombre.GotFocus, txtcodigo.GotFocus
 
 
         ' eventSender is late bound, so one handler serves all three text boxes.
@@ -646,7 +646,7 @@ Public Class frm_Principal
 
     End Sub
 
-    Private Sub SetBlancoSalida(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtObservaciones.LostFocus, txtnombre.LostFocus, txtcodigo.LostFocus
+    Private Sub txt_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtObservaciones.LostFocus, txtnombre.LostFocus, txtcodigo.LostFocus
 
 
         ' Restores the theme's text box colour when the focus leaves.
@@ -658,7 +658,7 @@ Public Class frm_Principal
     ''' An edit enters edit mode only when _SoloConsulta allows it and the change does not come from
     ''' MostrarEmpleado.
     ''' </summary>
-    Private Sub txt_keypress(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtcodigo.TextChanged, txtnombre.TextChanged, txtObservaciones.TextChanged
+    Private Sub txt_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtcodigo.TextChanged, txtnombre.TextChanged, txtObservaciones.TextChanged
 
         If (_SoloConsulta) = True Then
             If _MostrarEmpleado = True Then
@@ -694,7 +694,7 @@ Public Class frm_Principal
     'Cancelar la inserción.
     ' */
     Private Sub cmdCancelar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancelar.Click
-        ' Rereads the edit restriction because NuevoEmpleado forces _SoloConsulta to True.
+        ' Rereads the edit restriction because cmdNuevo_Click forces _SoloConsulta to True.
         Call CancelarCambios()
         _SoloConsulta = _Colorear.ObtenerRestriccionModificar(Me.Name)
     End Sub
@@ -708,7 +708,7 @@ Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Same check as txt_keypress; this handler and the two below have no Handles clause.
+    ''' Same check as txt_TextChanged; this handler and the two below have no Handles clause.
     ''' </summary>
     Private Sub txtnombre_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         If (_SoloConsulta) = True Then
@@ -738,7 +738,7 @@ Public Class frm_Principal
     Private Sub cmdAceptar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAceptar.Click
 
         ' The clash check runs for every operation. For NUEVO and MODIFICAR, a clash names the
-        ' other record's Codigo through ShowMessage and keeps edit mode open.
+        ' other record's Codigo through ObtenerCodigo and keeps edit mode open.
         Dim cod As Long = ComprobarCodigoExistente(txtcodigo.Text)
 
         Select Case _Operacion
@@ -749,12 +749,12 @@ Public Class frm_Principal
                     ' returns True.
                     If guardar_datos() Then
                         CancelarCambios()
-                        ' Restores the restriction that NuevoEmpleado overrode.
+                        ' Restores the restriction that cmdNuevo_Click overrode.
                         _SoloConsulta = _Colorear.ObtenerRestriccionModificar(Me.Name)
                     End If
 
                 Else
-                    MsgBox("El codigo introducido corresponde a un registro ya existente." & vbCrLf & "Cambie el codigo y vuelva a intentar guardar." & ShowMessage(Str(cod)), MsgBoxStyle.Information, "Información")
+                    MsgBox("El codigo introducido corresponde a un registro ya existente." & vbCrLf & "Cambie el codigo y vuelva a intentar guardar." & ObtenerCodigo(Str(cod)), MsgBoxStyle.Information, "Información")
 
                 End If
 
@@ -767,7 +767,7 @@ Public Class frm_Principal
                     End If
 
                 Else
-                    MsgBox("El codigo introducido corresponde a un registro ya existente." & vbCrLf & "Cambie el codigo y vuelva a intentar guardar." & ShowMessage(Str(cod)), MsgBoxStyle.Information, "Información")
+                    MsgBox("El codigo introducido corresponde a un registro ya existente." & vbCrLf & "Cambie el codigo y vuelva a intentar guardar." & ObtenerCodigo(Str(cod)), MsgBoxStyle.Information, "Información")
 
                 End If
 
@@ -1021,15 +1021,15 @@ Public Class frm_Principal
     End Function
 
 
-    Private Function ShowMessage(ByVal codigoAjeno As String) As String
+    Private Function ObtenerCodigo(ByVal codigoAjeno As String) As String
         Dim dr As DataTableReader
         ' Returns the Codigo of the record with the given CodB, or "" if there is none; the save
         ' messages use it to name the clashing record.
-        ShowMessage = ""
+        ObtenerCodigo = ""
         dr = _ConexionBD.ConsultaBD_DataTableReader("SELECT Codigo FROM Razas WHERE CodB = " & codigoAjeno)
 
         If dr.Read Then
-            ShowMessage = dr("Codigo")
+            ObtenerCodigo = dr("Codigo")
         End If
 
     End Function
@@ -1074,7 +1074,7 @@ Public Class frm_Principal
     '/**
     ' * Muestra el nombre del ensamblado.
     ' */
-    Private Sub lblDll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImagenTitulo.Click
+    Private Sub ImagenTitulo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImagenTitulo.Click
         ' Shows the running assembly's name when the title image is clicked.
         lblDll.Text = Assembly.GetExecutingAssembly().GetName.Name
         lblDll.Visible = True
@@ -1190,14 +1190,14 @@ Public Class frm_Principal
     End Function
 
 
-    Private Sub frm_Principal_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.ResizeBegin
+    Private Sub frm_Principal_ResizeBegin(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.ResizeBegin
         'guardo los valores por defecto
         ancho = Me.Width
         ' Stores the size before the drag so ResizeEnd can return to it and rescale.
         alto = Me.Height
     End Sub
 
-    Private Sub frm_Principal_Resize_end(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub frm_Principal_ResizeEnd(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.ResizeEnd
         Dim altoActual, anchoActual As Double
         'obtengo los tamaños en el evento
         'me lleva a los datos por defecto
@@ -1219,7 +1219,7 @@ Public Class frm_Principal
     ''' Same rescale as ResizeEnd, but only when the window is maximised; other Resize events change
     ''' nothing.
     ''' </summary>
-    Private Sub frm_Principal_Resize1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
+    Private Sub frm_Principal_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
         'si esta maximizado
 
         If Me.WindowState = FormWindowState.Maximized Then

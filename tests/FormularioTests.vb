@@ -20,18 +20,18 @@ Public Class FormularioTests
     <Fact>
     Public Sub Navegacion_RecorreLasRazas()
         Dim f As frm_Principal = Abrir()
-        Pulsar(f, "UltimoEmpleado_Click")
+        Pulsar(f, "cmdUltimo_Click")
         Assert.Equal("Rubia Gallega", f.txtnombre.Text)
-        Pulsar(f, "AnteriorEmpleado_Click")
+        Pulsar(f, "cmdAnterior_Click")
         Assert.Equal("Frisona", f.txtnombre.Text)
-        Pulsar(f, "PrimerEmpleado_Click")
-        Pulsar(f, "AnteriorEmpleado_Click")
+        Pulsar(f, "cmdPrimero_Click")
+        Pulsar(f, "cmdAnterior_Click")
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
-        Pulsar(f, "AvanzarEmpleado_Click")
+        Pulsar(f, "cmdSiguiente_Click")
         Assert.Equal("Frisona", f.txtnombre.Text)
-        Pulsar(f, "DatagridVentas_Click", New DataGridViewCellEventArgs(0, 2))
+        Pulsar(f, "grid_razas_CellClick", New DataGridViewCellEventArgs(0, 2))
         Assert.Equal("Rubia Gallega", f.txtnombre.Text)
-        Pulsar(f, "DatagridVentas_Click", New DataGridViewCellEventArgs(0, -1))
+        Pulsar(f, "grid_razas_CellClick", New DataGridViewCellEventArgs(0, -1))
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
     End Sub
 
@@ -131,14 +131,14 @@ Public Class FormularioTests
     Public Sub Ayuda_SinPagina_LoDice()
         Dim f As frm_Principal = Abrir()
         f.lblTitulo.Text = "Registro Otra"
-        Assert.Equal({"Ayuda"}, Dialogos(Sub() Pulsar(f, "FMay_AbrirAyuda")))
+        Assert.Equal({"Ayuda"}, Dialogos(Sub() Pulsar(f, "AbrirAyuda_Click")))
     End Sub
 
     <Fact>
     Public Sub Ayuda_ConPagina_LaAbreSinAviso()
         Dim f As frm_Principal = Abrir()
         Environment.SetEnvironmentVariable("BROWSER", "true")
-        Assert.Empty(Dialogos(Sub() Pulsar(f, "FMay_AbrirAyuda")))
+        Assert.Empty(Dialogos(Sub() Pulsar(f, "AbrirAyuda_Click")))
     End Sub
 
 End Class

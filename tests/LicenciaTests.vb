@@ -27,7 +27,7 @@ Public Class LicenciaTests
     <Fact>
     Public Sub Nuevo_ConElLimiteAlcanzado_NoCambiaNada()
         Dim f As frm_Principal = Abrir()
-        Assert.Equal({"Aviso"}, Dialogos(Sub() Pulsar(f, "NuevoEmpleado_Click")))
+        Assert.Equal({"Aviso"}, Dialogos(Sub() Pulsar(f, "cmdNuevo_Click")))
         Assert.Equal("Asturiana de los Valles", f.txtnombre.Text)
         Assert.Equal(1L, Campo(f, "_CodigoCabecera"))
         Assert.Equal("", Campo(f, "_Operacion"))

@@ -34,9 +34,9 @@ Public Class UtilidadesTests
         Assert.Equal(Color.FromName("SteelBlue"), f.frHijo.BackColor)
         Pulsar(f, "fr_Zoom2_Click")
         Assert.Equal(primero, f.BackColor)
-        f.GetType().GetMethod("SetAzulEntrada", Privado).Invoke(f, {f.txtnombre, EventArgs.Empty})
+        f.GetType().GetMethod("txt_GotFocus", Privado).Invoke(f, {f.txtnombre, EventArgs.Empty})
         Assert.Equal(Color.FromName("LightBlue"), f.txtnombre.BackColor)
-        f.GetType().GetMethod("SetBlancoSalida", Privado).Invoke(f, {f.txtnombre, EventArgs.Empty})
+        f.GetType().GetMethod("txt_LostFocus", Privado).Invoke(f, {f.txtnombre, EventArgs.Empty})
         Assert.Equal(Color.FromName("White"), f.txtnombre.BackColor)
     End Sub
 
