@@ -1201,15 +1201,15 @@ Public Class frm_Principal
         Dim altoActual, anchoActual As Double
         'obtengo los tamaños en el evento
         'me lleva a los datos por defecto
-        altoActual = Me.Width
+        anchoActual = Me.Width
         ' The size is read at the end of the drag, the form goes back to the stored size,
         ' CambiarTamaño rescales it, and the outcome becomes the new base.
-        anchoActual = Me.Height
+        altoActual = Me.Height
 
         Me.Width = ancho
         Me.Height = alto
         'me redimensiona
-        Me._Redimensionar.CambiarTamaño(Me, ancho, alto, altoActual, anchoActual, True)
+        Me._Redimensionar.CambiarTamaño(Me, ancho, alto, anchoActual, altoActual, True)
         'guardo los valores definitivos
         ancho = Me.Width
         alto = Me.Height
@@ -1227,13 +1227,13 @@ Public Class frm_Principal
             Dim altoActual, anchoActual As Double
             'obtengo los tamaños en el evento
             'me lleva a los datos por defecto
-            altoActual = Me.Width
-            anchoActual = Me.Height
+            anchoActual = Me.Width
+            altoActual = Me.Height
 
             Me.Width = ancho
             Me.Height = alto
             'me redimensiona
-            Me._Redimensionar.CambiarTamaño(Me, ancho, alto, altoActual, anchoActual, True)
+            Me._Redimensionar.CambiarTamaño(Me, ancho, alto, anchoActual, altoActual, True)
             'guardo los valores definitivos
             ancho = Me.Width
             alto = Me.Height
