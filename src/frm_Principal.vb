@@ -363,8 +363,6 @@ Public Class frm_Principal
             Me.txtcodigo.Text = empleado.Cells("id").Value
             Me.txtnombre.Text = IIf(IsDBNull(empleado.Cells("raza").Value), "", empleado.Cells("raza").Value)
             Me.txtObservaciones.Text = IIf(IsDBNull(empleado.Cells("Observaciones").Value), "", empleado.Cells("Observaciones").Value)
-
-            Me.txtObservaciones.Text = IIf(IsDBNull(empleado.Cells("Observaciones").Value), "", empleado.Cells("Observaciones").Value)
             ' SELECT * feeds the grid, so RAZAS must have CodB and Empresa columns; CodB becomes
             ' the key for later saves and deletes.
             _CodigoCabecera = empleado.Cells("CodB").Value
@@ -607,7 +605,7 @@ Public Class frm_Principal
         ' record's CodB, or -1.
         Dim reader As DataTableReader
 
-        Dim str As String = "SELECT Codigo, CodB FROM Razas WHERE Codigo = " & Val(cod).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND CodB <> " & CStr(_CodigoCabecera) & ";"
+        Dim str As String = "SELECT Codigo, CodB FROM Razas WHERE Codigo = " & Val(cod).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND CodB <> " & _CodigoCabecera & ";"
 
 
         reader = _ConexionBD.ConsultaBD_DataTableReader(str)
@@ -631,7 +629,6 @@ Public Class frm_Principal
         Me.txtcodigo.Text = ""
 
         Me.txtnombre.Text = ""
-        Me.txtObservaciones.Text = ""
         Me.txtObservaciones.Text = ""
 
         ' Holds _TablaMigrada until MostrarEmpleado reads a row's Empresa.
@@ -760,9 +757,7 @@ Public Class frm_Principal
 
             Case "MODIFICAR"
                 If cod = -1 Then
-                    Dim b As Boolean = guardar_datos()
-
-                    If b Then
+                    If guardar_datos() Then
                         CancelarCambios()
                     End If
 
@@ -813,15 +808,13 @@ Public Class frm_Principal
         Dim estado As Boolean = False
         'comprobar datos
         If (ComprobarDatos()) = True Then
-            On Error Resume Next
-            On Error GoTo 0
 
             SentenciaSQL = SentenciaSQL & "Codigo = '" & Me.txtcodigo.Text.Replace("'", "''") & "'"
             SentenciaSQL = SentenciaSQL & ", Raza= '" & Me.txtnombre.Text.Replace("'", "''") & "'"
             SentenciaSQL = SentenciaSQL & ", Observaciones = '" & Me.txtObservaciones.Text.Replace("'", "''") & "'"
 
             If _Operacion = "NUEVO" Then
-                SentenciaSQL = SentenciaSQL & ", Codb = '" & CStr(Me._CodigoCabecera) & "'"
+                SentenciaSQL = SentenciaSQL & ", Codb = '" & Me._CodigoCabecera & "'"
 
                 SentenciaSQL = SentenciaSQL & ";"
 
@@ -829,7 +822,7 @@ Public Class frm_Principal
 
             ElseIf _Operacion = "MODIFICAR" Then
 
-                _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & CStr(Me._CodigoCabecera) & IIf(_OperadorSQL, " AND codp = '" & _DescripcionCabecera & "'", ""), True, 22, "Modificación de datos de razas", "", _CodEmpleado)
+                _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & Me._CodigoCabecera & IIf(_OperadorSQL, " AND codp = '" & _DescripcionCabecera & "'", ""), True, 22, "Modificación de datos de razas", "", _CodEmpleado)
 
             End If
 
@@ -837,7 +830,7 @@ Public Class frm_Principal
             ' True whether or not that row is found.
             Call cargarGridRazas()
 
-            Call BuscarEnGrid(CStr(_CodigoCabecera), "", "CodB", "", Me.grid_razas)
+            Call BuscarEnGrid(_CodigoCabecera, "", "CodB", "", Me.grid_razas)
             Call MostrarEmpleado()
             estado = True
 
@@ -905,7 +898,7 @@ Public Class frm_Principal
         Dim SentenciaSQL As String
         ' Soft delete: sets CodB to -1 on the row whose CodB is _CodigoCabecera instead of
         ' removing it, then reloads the grid and shows its current row.
-        SentenciaSQL = "CodB = " & -1 & ";"
+        SentenciaSQL = "CodB = -1;"
         _ConexionBD.Update_BD_Local("RAZAS", SentenciaSQL, _TablaMigrada, _OperadorSQL, "CodB = " & _CodigoCabecera, True, 23, "", "", _CodEmpleado)
         Call cargarGridRazas()
         Call MostrarEmpleado()
@@ -939,8 +932,7 @@ Public Class frm_Principal
     ''' </summary>
     Private Function Color_TextoMasOscuro(ByVal indice As Object) As System.Drawing.Color
 
-        Dim fila As Object = indice
-        Select Case fila
+        Select Case indice
             Case 0
                 Color_TextoMasOscuro = fr_Zoom4.BackColor
             Case 1
